@@ -107,7 +107,7 @@ GT_ErrorExit:
     ''' The argument only decides whether anything happens. Whatever object is passed, the first
     ''' process named Gestor is killed and the global Gestor reference is cleared.
     ''' </summary>
-    Sub SGT_Zamknij(ByRef Obiekt_SGT As Object)
+    Sub SGT_Zamknij(ByVal Obiekt_SGT As Object)
         If Not IsNothing(Obiekt_SGT) Then
             Try
                 Dim proces() As System.Diagnostics.Process
