@@ -118,11 +118,10 @@ Public Class Form1
                             If DT_K.Rows.Count > 0 Then
                                 Module_JK_SubiektGT.SGT_Email_Ustaw(_wiersz.Item("em_Id"), DT_K.Rows(0).Item("adr_Id"))
                                 Kontrahent_Ustawiony = True
+                                ' The first phrase that links the email ends the search, so no
+                                ' later phrase or pass unsets or relinks it.
+                                Exit For
                             Else
-                                ' The flag reflects only the last phrase found in the text. A
-                                ' later phrase with no match sets it back to False even after an
-                                ' earlier phrase linked the email, and the fallback passes then
-                                ' still run.
                                 Kontrahent_Ustawiony = False
                             End If
                         End If
@@ -150,6 +149,7 @@ Public Class Form1
                                 If DT_K.Rows.Count > 0 Then
                                     Module_JK_SubiektGT.SGT_Email_Ustaw(_wiersz.Item("em_Id"), DT_K.Rows(0).Item("adr_Id"))
                                     Kontrahent_Ustawiony = True
+                                    Exit For
                                 Else
                                     Kontrahent_Ustawiony = False
                                 End If
