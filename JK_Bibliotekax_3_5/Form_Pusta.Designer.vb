@@ -16,6 +16,7 @@ Partial Class Form_Pusta
         'JK_Status_Bar
         '
         Me.JK_Status_Bar.Controls.Add(Me.TS_Lewy)
+        Me.JK_Status_Bar.Controls.Add(Me._Form_Opcje)
         Me.JK_Status_Bar.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.JK_Status_Bar.Location = New System.Drawing.Point(0, 240)
         Me.JK_Status_Bar.Name = "JK_Status_Bar"
@@ -42,16 +43,14 @@ Partial Class Form_Pusta
         '
         '_Form_Opcje
         '
-        Me._Form_Opcje.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._Form_Opcje.Location = New System.Drawing.Point(242, 242)
+        Me._Form_Opcje.Dock = System.Windows.Forms.DockStyle.Right
         Me._Form_Opcje.Name = "_Form_Opcje"
-        Me._Form_Opcje.Size = New System.Drawing.Size(40, 18)
+        Me._Form_Opcje.Size = New System.Drawing.Size(40, 22)
         Me._Form_Opcje.Text = "..."
         '
         'Form_Pusta
         '
         Me.ClientSize = New System.Drawing.Size(284, 262)
-        Me.Controls.Add(Me._Form_Opcje)
         Me.Controls.Add(Me.JK_Status_Bar)
         Me.Name = "Form_Pusta"
         Me.JK_Status_Bar.ResumeLayout(False)
