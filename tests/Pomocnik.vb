@@ -14,7 +14,8 @@ Module Pomocnik
     ''' stubs/sgt.sql and src/JK_KNT.sql, as the options window would; returns its path.
     ''' </summary>
     Function Nowe_Ustawienia() As String
-        Registry.CurrentUser.DeleteSubKeyTree("Software\JK\" & Application.ProductName, False)
+        ' Under the test runner the library's Application.ProductName is the library's own name.
+        Registry.CurrentUser.DeleteSubKeyTree("Software\JK\" & GetType(Form_Pusta).Assembly.GetName().Name, False)
         Dim baza As String = Path.Combine(Path.GetTempPath(), "jk_sgt_" & Guid.NewGuid.ToString("N") & ".db")
         Using polaczenie As New SqliteConnection("Data Source=" & baza)
             polaczenie.Open()
@@ -31,18 +32,25 @@ Module Pomocnik
 
     ''' <summary>
     ''' Starts the program on fresh settings as My.MyApplication does: Form1's default instance,
-    ''' shown, so that Form1_Load runs. What an earlier test left open is closed first.
+    ''' shown, so that Form1_Load runs.
     ''' </summary>
     Function Uruchom_Form1() As Form1
-        For Each forma As Form In Application.OpenForms.Cast(Of Form).ToList()
-            forma.Close()
-        Next
         Nowe_Ustawienia()
         Dim glowna As Form1 = JK_SGT_Email.My.Forms.Form1
         glowna.Show()
         Application.DoEvents()
         Return glowna
     End Function
+
+    ''' <summary>
+    ''' Handles the window events until warunek holds, for 5 seconds at most.
+    ''' </summary>
+    Sub Czekaj(warunek As Func(Of Boolean))
+        Dim koniec As Date = Now.AddSeconds(5)
+        While Not warunek() And Now < koniec
+            Application.DoEvents()
+        End While
+    End Sub
 
     ''' <summary>
     ''' Runs akcja on the options window once it is open (it opens modal).
