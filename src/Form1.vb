@@ -77,7 +77,7 @@ Public Class Form1
 
         ' With no subject phrases only the base filter applies. Results come newest received
         ' first.
-        Dim DT_Email As DataTable = Tabela_Select("*", "em__Email", filtr1 & IIf(Not filtr_tekst.Trim = "", " and ( " & filtr_tekst & " )", ""), "em_Received DESC", False)
+        Dim DT_Email As DataTable = Tabela_Select("*", "em__Email", filtr1 & IIf(Not filtr_tekst.Trim = "", IIf(Not filtr1 = "", " and ", "") & " ( " & filtr_tekst & " )", ""), "em_Received DESC", False)
 
         Dim Kontrahent_Ustawiony As Boolean = False
 
@@ -100,8 +100,8 @@ Public Class Form1
                         ind = InStr(_str, fraza.Trim)
                         If ind > 0 Then
                             ind = ind + fraza.Trim.Length
-                            If InStr(_str, " ") > 0 Then
-                                Kontrahent_pom = Mid(_str.Trim, ind, InStr(_str, " "))
+                            If InStr(ind + 1, _str, " ") > 0 Then
+                                Kontrahent_pom = Mid(_str.Trim, ind, InStr(ind + 1, _str, " ") - ind)
                             Else
                                 Kontrahent_pom = Mid(_str.Trim, ind)
                             End If

@@ -15,8 +15,8 @@ INSERT INTO adr__Ewid (adr_Id, adr_IdObiektu, adr_TypAdresu, adr_Nazwa, adr_Miej
 
 INSERT INTO em__Email (em_Id, em_Subject, em_From, em_To, em_Date, em_Received, em_DeleteStat, em_CustomerId, em_Source) VALUES
     (1, 'Zamówienie - Marek', 'anna@example.com', 'biuro@example.com', '2026-11-02 09:00:00', '2026-11-02 09:01:00', 0, NULL,
-     'From: Anna Nowak <anna@example.com>' || char(13, 10) || 'To: biuro@example.com' || char(13, 10, 13, 10) ||
-     'Dzień dobry,' || char(13, 10) || 'Marek KH01' || char(13, 10) || 'Pozdrawiam' || char(13, 10)),
+     'Return-Path: <anna@example.com>' || char(13, 10) || 'From: Anna Nowak <anna@example.com>' || char(13, 10) || 'To: biuro@example.com' || char(13, 10, 13, 10) ||
+     'Dzień dobry,' || char(13, 10) || 'Marek KH01 - zamówienie' || char(13, 10) || 'Pozdrawiam' || char(13, 10)),
     (2, 'Marek - formularz', 'piotr@example.com', 'biuro@example.com', '2026-11-04 10:00:00', '2026-11-04 10:01:00', 0, NULL,
      'From: Piotr Wiśniewski <piotr@example.com>' || char(13, 10, 13, 10) ||
      'Klient: Marek <a href="https://example.com/klient/KH02">KH02</a>' || char(13, 10)),
