@@ -51,8 +51,7 @@ Module Module_JK_SubiektGT
             .Operator = Rejestr_Odczytaj("Nakladka_Operator") 'Operator systemu
             .OperatorHaslo = JK_Kr(Rejestr_Odczytaj("Nakladka_Haslo"), False) 'hasło operatora
 
-            ' 16 & 2 joins the digits as text, so CInt gives 162, not 18.
-            SGT_ObiektGlowny_Subiekt = .Uruchom(0, CInt(16 & 2)) 'Uruchomienie aplikacji
+            SGT_ObiektGlowny_Subiekt = .Uruchom(0, 16 Or 2) 'Uruchomienie aplikacji
         End With
         If Not IsNothing(SGT_ObiektGlowny_Subiekt) Then
             SGT_Aplikacja_OK = True
