@@ -259,8 +259,9 @@ GT_ErrorExit:
     ''' </summary>
     Public Function SGT_DodajKontrahenta(_id As Integer, _akronim As String, _regon As String, _nip As String, _name As String, _phone As String, _email As String, _address_city As String, _address_street As String, _address_code As String, _address_country As String) As String
         Dim RTN_Error As String
+        Dim kontrahent As InsERT.Kontrahent = Nothing
         Try
-            Dim kontrahent As InsERT.Kontrahent = SGT_ObiektGlowny_Subiekt.Kontrahenci.Dodaj()
+            kontrahent = SGT_ObiektGlowny_Subiekt.Kontrahenci.Dodaj()
             kontrahent.Typ = 0
             kontrahent.Symbol = _akronim
             kontrahent.REGON = _regon
@@ -290,6 +291,7 @@ GT_ErrorExit:
             Return RTN_Error
         Catch ex As Exception
             RTN_Error = ex.Message
+            If Not IsNothing(kontrahent) Then kontrahent.Zamknij()
             Return RTN_Error
         End Try
     End Function
