@@ -201,49 +201,34 @@ GT_ErrorExit:
             Select Case CType(_Email_Oddaj, SGT_Email_Property).ToString.ToUpper
                 Case SGT_Email_Property.Tresc.ToString.ToUpper
                     rtnStr = Email.Tresc
-                    Return rtnStr
                 Case SGT_Email_Property.Temat.ToString.ToUpper
                     rtnStr = Email.Temat
-                    Return rtnStr
                 Case SGT_Email_Property.Zalaczniki.ToString.ToUpper
                     rtnStr = Email.Zalaczniki
-                    Return rtnStr
                 Case SGT_Email_Property.DoWiadomosci.ToString.ToUpper
                     rtnStr = Email.DoWiadomosci
-                    Return rtnStr
                 Case SGT_Email_Property.NadawcaAdres.ToString.ToUpper
                     rtnStr = Email.NadawcaAdres
-                    Return rtnStr
                 Case SGT_Email_Property.AdresZwrotny.ToString.ToUpper
                     rtnStr = Email.AdresZwrotny
-                    Return rtnStr
                 Case SGT_Email_Property.FormatHTML.ToString.ToUpper
                     rtnStr = Email.FormatHTML
-                    Return rtnStr
                 Case SGT_Email_Property.KlientId.ToString.ToUpper
                     rtnStr = Email.KlientId
-                    Return rtnStr
                 Case SGT_Email_Property.KontoId.ToString.ToUpper
                     rtnStr = Email.KontoId
-                    Return rtnStr
                 Case SGT_Email_Property.Konto.ToString.ToUpper
                     rtnStr = Email.Konto
-                    Return rtnStr
                 Case SGT_Email_Property.LiczbaZalacznikow.ToString.ToUpper
                     rtnStr = Email.LiczbaZalacznikow
-                    Return rtnStr
                 Case SGT_Email_Property.Nadawca.ToString.ToUpper
                     rtnStr = Email.Nadawca
-                    Return rtnStr
                 Case SGT_Email_Property.Odbiorca.ToString.ToUpper
                     rtnStr = Email.Odbiorca
-                    Return rtnStr
                 Case SGT_Email_Property.Status.ToString.ToUpper
                     rtnStr = Email.Status
-                    Return rtnStr
                 Case SGT_Email_Property.Zrodlo.ToString.ToUpper
                     rtnStr = Email.Zrodlo
-                    Return rtnStr
             End Select
 
             Email.Zamknij()
