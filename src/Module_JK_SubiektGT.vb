@@ -8,6 +8,7 @@ Module Module_JK_SubiektGT
     Public demo As Boolean
     Public SGT_ObiektGlowny_Subiekt As InsERT.Subiekt = Nothing
     Public SGT_ObiektGlowny_Gestor As InsERT.Gestor = Nothing
+    Public SGT_Proces_Gestor As System.Diagnostics.Process = Nothing
 
     Public __User As String = ""
     Public __User_Przelewy As Boolean = False
@@ -85,7 +86,11 @@ GT_ErrorExit:
             .Baza = Rejestr_Odczytaj("Serwer_Baza") 'Baza danych
             .Operator = Rejestr_Odczytaj("Nakladka_Operator") 'Operator systemu
             .OperatorHaslo = JK_Kr(Rejestr_Odczytaj("Nakladka_Haslo"), False) 'hasło operatora
+            ' The Gestor process that this start adds is the one SGT_Zamknij ends, not one the
+            ' user already runs.
+            Dim procesy() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName("Gestor")
             SGT_ObiektGlowny_Gestor = .Uruchom(0, 4) 'Uruchomienie aplikacji
+            SGT_Proces_Gestor = System.Diagnostics.Process.GetProcessesByName("Gestor").FirstOrDefault(Function(p) Not procesy.Any(Function(q) q.Id = p.Id))
         End With
 
         If Not IsNothing(SGT_ObiektGlowny_Gestor) Then
@@ -103,23 +108,21 @@ GT_ErrorExit:
 
 #Region "Zamknij"
     ''' <summary>
-    ''' The argument only decides whether anything happens. Whatever object is passed, the first
-    ''' process named Gestor is killed and the global Gestor reference is cleared.
+    ''' For the Gestor, the Gestor process that SGT_UruchomGestorGT started is killed and the
+    ''' global Gestor reference is cleared. For the Subiekt, the global Subiekt reference is cleared.
     ''' </summary>
     Sub SGT_Zamknij(ByVal Obiekt_SGT As Object)
         If Not IsNothing(Obiekt_SGT) Then
             Try
-                Dim proces() As System.Diagnostics.Process
-                proces = System.Diagnostics.Process.GetProcessesByName("Gestor")
-                ' If no Gestor process is running, the empty array makes this index throw, and the
-                ' exception is caught and ignored.
-                proces(0).Kill()
+                ' If that start added no Gestor process, Kill on Nothing throws, and the exception is
+                ' caught and ignored.
+                If Obiekt_SGT Is SGT_ObiektGlowny_Gestor Then SGT_Proces_Gestor.Kill()
             Catch ex As Exception
                 Dim pom_error = 0
             End Try
 
             Try
-                SGT_ObiektGlowny_Gestor = Nothing
+                If Obiekt_SGT Is SGT_ObiektGlowny_Subiekt Then SGT_ObiektGlowny_Subiekt = Nothing Else SGT_ObiektGlowny_Gestor = Nothing
             Catch ex As Exception
                 Dim pom_error = 0
             End Try

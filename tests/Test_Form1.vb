@@ -130,10 +130,16 @@ Public Class Test_Form1
 
     <Fact>
     Sub Zamkniecie_zwalnia_Gestora()
+        ' A Gestor that the user already runs, which closing leaves running.
+        Dim katalog As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))).FullName
+        IO.File.Copy("/bin/sleep", IO.Path.Combine(katalog, "Gestor"))
+        Dim gestor_uzytkownika As Process = Process.Start(IO.Path.Combine(katalog, "Gestor"), "60")
         Dim forma As Form1 = Uruchom_Form1()
         Assert.NotNull(SGT_ObiektGlowny_Gestor)
         forma.Close()
         Assert.Null(SGT_ObiektGlowny_Gestor)
+        Assert.False(gestor_uzytkownika.WaitForExit(500))
+        gestor_uzytkownika.Kill()
     End Sub
 
     <Fact>
@@ -148,6 +154,10 @@ Public Class Test_Form1
 
         SGT_DodajTowar()
         Assert.Equal(1, Tabela_Select("tw_Symbol", "tw__Towar", "", "", False).Rows.Count)
+
+        SGT_Zamknij(SGT_ObiektGlowny_Subiekt)
+        Assert.Null(SGT_ObiektGlowny_Subiekt)
+        Assert.NotNull(SGT_ObiektGlowny_Gestor)
     End Sub
 
 End Class
