@@ -201,7 +201,7 @@ GT_ErrorExit:
 
             ' The enum value is matched by its upper-cased name. An integer outside the enum turns
             ' into its number as text, matches no case, and the function returns Nothing.
-            Select Case CType(_Email_Oddaj, SGT_Email_Property).ToString.ToUpper
+            Select Case _Email_Oddaj.ToString.ToUpper
                 Case SGT_Email_Property.Tresc.ToString.ToUpper
                     rtnStr = Email.Tresc
                 Case SGT_Email_Property.Temat.ToString.ToUpper
