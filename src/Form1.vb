@@ -309,7 +309,6 @@ Public Class Form1
                 TextBox3.Text = Module_JK_SubiektGT.SGT_Email_Odczytaj(DGV.SelectedRows(0).Cells("DGV_Column2").Value, Module_JK_SubiektGT.SGT_Email_Property.Nadawca)
 
             Catch ex As Exception
-                Dim d = 0
             End Try
 
         End If
@@ -349,7 +348,7 @@ Public Class Form1
         End If
         TSP1.Visible = False
         ' Restores the status text saved at the start of the tick.
-        TSL_Status.Text() = tek_tekst
+        TSL_Status.Text = tek_tekst
     End Sub
 
     Private Sub CheckBox_SprawdzajAutomatycznie_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_SprawdzajAutomatycznie.CheckedChanged

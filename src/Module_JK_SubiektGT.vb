@@ -118,13 +118,11 @@ GT_ErrorExit:
                 ' caught and ignored.
                 If Obiekt_SGT Is SGT_ObiektGlowny_Gestor Then SGT_Proces_Gestor.Kill()
             Catch ex As Exception
-                Dim pom_error = 0
             End Try
 
             Try
                 If Obiekt_SGT Is SGT_ObiektGlowny_Subiekt Then SGT_ObiektGlowny_Subiekt = Nothing Else SGT_ObiektGlowny_Gestor = Nothing
             Catch ex As Exception
-                Dim pom_error = 0
             End Try
 
         End If
@@ -246,7 +244,6 @@ GT_ErrorExit:
     ''' Returns an empty string on success and the exception message otherwise.
     ''' </summary>
     Public Function SGT_DodajKontrahenta(_id As Integer, _akronim As String, _regon As String, _nip As String, _name As String, _phone As String, _email As String, _address_city As String, _address_street As String, _address_code As String, _address_country As String) As String
-        Dim RTN_Error As String
         Dim kontrahent As InsERT.Kontrahent = Nothing
         Try
             kontrahent = SGT_ObiektGlowny_Subiekt.Kontrahenci.Dodaj()
@@ -275,12 +272,10 @@ GT_ErrorExit:
             Tabela_Insert("JK_KNT_ODB", "KNT_ODB_KNTID", _id, "KNT_ODB_ID", "KNT_ODB_ID", False)
             Tabela_Insert("JK_KNT_WYS", "KNT_WYS_KNTID", kontrahent.Identyfikator, "KNT_WYS_ID", "KNT_WYS_ID", False)
             kontrahent.Zamknij()
-            RTN_Error = ""
-            Return RTN_Error
+            Return ""
         Catch ex As Exception
-            RTN_Error = ex.Message
             If Not IsNothing(kontrahent) Then kontrahent.Zamknij()
-            Return RTN_Error
+            Return ex.Message
         End Try
     End Function
 
